@@ -52,62 +52,63 @@ Public Class Form1
 
         Try
 
-            Dim reader As New XmlTextReader("http://www.picturesite.example/mobile_applications.xml")
-            ' No external DTDs or entities are fetched while parsing the feed.
-            reader.XmlResolver = Nothing
+            Using reader As New XmlTextReader("http://www.picturesite.example/mobile_applications.xml")
+                ' No external DTDs or entities are fetched while parsing the feed.
+                reader.XmlResolver = Nothing
 
-            Do While reader.Read() And Found = False
-                System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-                Select Case reader.NodeType
-                    Case XmlNodeType.Element
+                Do While reader.Read() And Found = False
+                    System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+                    Select Case reader.NodeType
+                        Case XmlNodeType.Element
 
-                        If reader.Name = "person" Then
-                            Dim lb As New Label
+                            If reader.Name = "person" Then
+                                Dim lb As New Label
 
-                            lb.Dock = DockStyle.Top
+                                lb.Dock = DockStyle.Top
 
-                            lb.BackColor = Color.Black
-                            lb.Height = 10
+                                lb.BackColor = Color.Black
+                                lb.Height = 10
 
-                            Dim p As New PictureBox
-                            ' The "image" attribute is the banner URL, and "image2" is the page
-                            ' that preview opens.
-                            Dim Req As HttpWebRequest = WebRequest.Create(reader("image"))
+                                Dim p As New PictureBox
+                                ' The "image" attribute is the banner URL, and "image2" is the page
+                                ' that preview opens.
+                                Dim Req As HttpWebRequest = WebRequest.Create(reader("image"))
 
-                            Dim Rep As HttpWebResponse = Req.GetResponse
-                            Dim bit As New Bitmap(Rep.GetResponseStream)
+                                Dim bit As Bitmap
+                                Using Rep As HttpWebResponse = Req.GetResponse
+                                    bit = New Bitmap(Rep.GetResponseStream)
+                                End Using
 
-                            Rep.Close()
-                            p.SizeMode = PictureBoxSizeMode.StretchImage
-                            p.Image = bit
+                                p.SizeMode = PictureBoxSizeMode.StretchImage
+                                p.Image = bit
 
-                            p.Height = 100
-                            p.Width = 480
-                            p.Dock = DockStyle.Top
-                            p.Tag = reader("image2")
-                            AddHandler p.Click, AddressOf preview
-                            pct = pct + 1
-                            TabPage2.Controls.Add(p)
-                            TabPage2.Controls.Add(lb)
+                                p.Height = 100
+                                p.Width = 480
+                                p.Dock = DockStyle.Top
+                                p.Tag = reader("image2")
+                                AddHandler p.Click, AddressOf preview
+                                pct = pct + 1
+                                TabPage2.Controls.Add(p)
+                                TabPage2.Controls.Add(lb)
 
-                            ' Keeps the Welcome tab showing while banners are added.
-                            TabControl1.SelectedIndex = 0
+                                ' Keeps the Welcome tab showing while banners are added.
+                                TabControl1.SelectedIndex = 0
 
-                        End If
+                            End If
 
-                    Case XmlNodeType.EndElement
-                        ' Only this branch stops the timer; if the feed ends early or throws, the
-                        ' next tick runs GetPictures again.
-                        If reader.Name = "Peoples" Then
-                            Found = True
-                            System.Windows.Forms.Cursor.Current = Cursors.Default
-                            lblStatus.Text = "Picture are available now!"
-                            Timer1.Enabled = False
-                        End If
+                        Case XmlNodeType.EndElement
+                            ' The feed's closing element: every banner is in.
+                            If reader.Name = "Peoples" Then
+                                Found = True
+                                System.Windows.Forms.Cursor.Current = Cursors.Default
+                                lblStatus.Text = "Picture are available now!"
+                                Timer1.Enabled = False
+                            End If
 
-                End Select
+                    End Select
 
-            Loop
+                Loop
+            End Using
 
         Catch ex As Exception
 
@@ -119,6 +120,8 @@ Public Class Form1
 
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' One load only: a feed that fails or ends early is not read again, so no banner is added twice.
+        Timer1.Enabled = False
         GetPictures()
     End Sub
 End Class

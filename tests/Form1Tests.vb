@@ -67,11 +67,12 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub FeedWithoutPeoplesEndLeavesTheTimerOnToRetry()
+    Public Sub FeedWithoutPeoplesEndIsReadOnce()
         WithForm("<Peoples/>", Sub(form)
-                                   form.GetPictures()
+                                   ' The timer's tick, as three seconds after the start.
+                                   GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form.Timer1, New Object() {EventArgs.Empty})
                                    Assert.Empty(form.TabPage2.Controls)
-                                   Assert.True(form.Timer1.Enabled)
+                                   Assert.False(form.Timer1.Enabled)
                                End Sub)
     End Sub
 
